@@ -193,7 +193,7 @@ Public Class frmMain
             WriteExportFile("Visit Number: " & txtVisitNumber.Text, txtRaterIntitials.Text)
 
             Dim strpath As String = AppDomain.CurrentDomain.BaseDirectory
-            strpath = strpath.Substring(0, strpath.LastIndexOf("\"))
+            strpath = strpath.Substring(0, strpath.LastIndexOf(Path.DirectorySeparatorChar))
 
             
             'Setup forlder names
@@ -353,7 +353,7 @@ Public Class frmMain
     ''' </summary>
     Public Sub WriteExportFile(ByVal strLine As String, ByVal strRater As String)
         Dim strpath As String = AppDomain.CurrentDomain.BaseDirectory
-        strpath = strpath.Substring(0, strpath.LastIndexOf("\"))
+        strpath = strpath.Substring(0, strpath.LastIndexOf(Path.DirectorySeparatorChar))
 
         ' Open the log file to append to. 
         Dim sw As StreamWriter = File.AppendText(gstrZipPath & strRater & ".log")
