@@ -1,6 +1,3 @@
-Imports System.Configuration
-Imports System.Reflection
-
 Public Class VisitDateTests
     <Fact>
     Public Sub FocusShowsTheCalendarAndAPickedDateFillsTheField()
