@@ -29,22 +29,25 @@ Public Class UploadTests
         File.WriteAllBytes(pdf, pdfBytes)
     End Sub
 
-    Private Sub Fill(ByVal form As Form, ByVal subjectNumber As String)
-        Control(Of TextBox)(form, "txtProtocol").Text = "P1"
-        Control(Of TextBox)(form, "txtRaterIntitials").Text = "RT"
-        Control(Of TextBox)(form, "txtSubjectNumber").Text = subjectNumber
-        Control(Of TextBox)(form, "txtVisitDate").Text = "12/15/2026"
-        Control(Of TextBox)(form, "txtVisitNumber").Text = "V3"
-    End Sub
+    ''' <summary>Fills the five fields, clicks Upload File and returns the status lines; one box is closed.</summary>
+    Private Function ClickUpload(ByVal subjectNumber As String) As List(Of String)
+        Dim status As List(Of String) = Nothing
+        WithForm(dir & "zips/", pdf, Sub(form)
+            Control(Of TextBox)(form, "txtProtocol").Text = "P1"
+            Control(Of TextBox)(form, "txtRaterIntitials").Text = "RT"
+            Control(Of TextBox)(form, "txtSubjectNumber").Text = subjectNumber
+            Control(Of TextBox)(form, "txtVisitDate").Text = "12/15/2026"
+            Control(Of TextBox)(form, "txtVisitNumber").Text = "V3"
+            Assert.Equal(1, ClosingBoxes(AddressOf Control(Of Button)(form, "btnUpload").PerformClick))
+            status = StatusLines(form)
+        End Sub)
+        Return status
+    End Function
 
     <Fact>
     Public Sub UploadSendsTheRenamedPdfAndTheLogInOneZip()
         Dim before As String() = Directory.GetFiles(uploads)
-        WithForm(dir & "zips/", pdf, Sub(form)
-            Fill(form, "S2")
-            Assert.Equal(1, ClosingBoxes(AddressOf Control(Of Button)(form, "btnUpload").PerformClick))
-            Assert.Contains("The file has uploaded successfully!", StatusLines(form))
-        End Sub)
+        Assert.Contains("The file has uploaded successfully!", ClickUpload("S2"))
 
         Dim zip As String = Directory.GetFiles(uploads).Except(before).Single()
         Dim name As String = Path.GetFileNameWithoutExtension(zip)
@@ -65,11 +68,7 @@ Public Class UploadTests
     <Fact>
     Public Sub AnEmptyFieldStopsTheUploadWithABox()
         Dim before As String() = Directory.GetFiles(uploads)
-        WithForm(dir & "zips/", pdf, Sub(form)
-            Fill(form, "")
-            Assert.Equal(1, ClosingBoxes(AddressOf Control(Of Button)(form, "btnUpload").PerformClick))
-            Assert.Equal("All fields are required", StatusLines(form).Last())
-        End Sub)
+        Assert.Equal("All fields are required", ClickUpload("").Last())
         Assert.Empty(Directory.GetFiles(dir & "zips/"))
         Assert.Equal(before, Directory.GetFiles(uploads))
     End Sub
