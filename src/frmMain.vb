@@ -185,7 +185,9 @@ Public Class frmMain
             End If
 
             ' Each call opens and closes the rater's log again. All five lines must be written
-            ' before the zip is built, because the zip picks up the log file.
+            ' before the zip is built, because the zip picks up the log file. A log left by an
+            ' earlier click is removed first, so the zip holds this upload's values alone.
+            File.Delete(gstrZipPath & txtRaterIntitials.Text & ".log")
             WriteExportFile("Protocol: " & txtProtocol.Text, txtRaterIntitials.Text)
             WriteExportFile("Rater Initials: " & txtRaterIntitials.Text, txtRaterIntitials.Text)
             WriteExportFile("Subject Number: " & txtSubjectNumber.Text, txtRaterIntitials.Text)
@@ -252,6 +254,7 @@ Public Class frmMain
     ''' credentials.
     ''' </summary>
     Public Function UploadFile(ByVal strFileToUpload As String, ByVal strUrl As String, ByVal strUserName As String, ByVal strPassword As String) As Boolean
+        Dim fs As System.IO.FileStream = Nothing
         Try
             Dim uri As String = strUrl
             Dim port As String = ""
@@ -277,7 +280,6 @@ Public Class frmMain
             req.Method = "PUT"
 
             Dim stream As System.IO.Stream
-            Dim fs As System.IO.FileStream
             Dim buffer() As Byte
             Dim bytesread As Integer
 
@@ -287,8 +289,10 @@ Public Class frmMain
             'get the file length for ContentLength
             Dim filelength As Int64 = My.Computer.FileSystem.GetFileInfo(strFileToUpload).Length
 
+            ' Sent whole with its ContentLength, not chunked: a chunked request that also has a
+            ' length can hang on its last write under Mono.
             req.ContentLength = filelength
-            req.SendChunked = True
+            req.SendChunked = False
             req.Headers.Add("Translate: f")
             req.AllowWriteStreamBuffering = True
 
@@ -342,6 +346,8 @@ Public Class frmMain
             ' when an exception is caught.
             Return True
         Catch ex As Exception
+            ' Releases the zip when a read or write fails before it is closed above.
+            If fs IsNot Nothing Then fs.Close()
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, gstrMSGBoxTitle)
             UpdateListBox(ex.Message)
 

@@ -29,16 +29,18 @@ Public Class UploadTests
         File.WriteAllBytes(pdf, pdfBytes)
     End Sub
 
-    ''' <summary>Fills the five fields, clicks Upload File and returns the status lines; one box is closed.</summary>
-    Private Function ClickUpload(ByVal subjectNumber As String) As List(Of String)
+    ''' <summary>Fills the five fields, clicks Upload File once per subject number in one session and returns the status lines; one box a click is closed.</summary>
+    Private Function ClickUpload(ByVal ParamArray subjectNumbers As String()) As List(Of String)
         Dim status As List(Of String) = Nothing
         WithForm(dir & "zips/", pdf, Sub(form)
             Control(Of TextBox)(form, "txtProtocol").Text = "P1"
             Control(Of TextBox)(form, "txtRaterIntitials").Text = "RT"
-            Control(Of TextBox)(form, "txtSubjectNumber").Text = subjectNumber
             Control(Of TextBox)(form, "txtVisitDate").Text = "12/15/2026"
             Control(Of TextBox)(form, "txtVisitNumber").Text = "V3"
-            Assert.Equal(1, ClosingBoxes(AddressOf Control(Of Button)(form, "btnUpload").PerformClick))
+            For Each subjectNumber As String In subjectNumbers
+                Control(Of TextBox)(form, "txtSubjectNumber").Text = subjectNumber
+                Assert.Equal(1, ClosingBoxes(AddressOf Control(Of Button)(form, "btnUpload").PerformClick))
+            Next
             status = StatusLines(form)
         End Sub)
         Return status
@@ -47,9 +49,10 @@ Public Class UploadTests
     <Fact>
     Public Sub UploadSendsTheRenamedPdfAndTheLogInOneZip()
         Dim before As String() = Directory.GetFiles(uploads)
-        Assert.Contains("The file has uploaded successfully!", ClickUpload("S2"))
+        ' A second click in the same session sends a log of its own values only.
+        Assert.Contains("The file has uploaded successfully!", ClickUpload("S1", "S2"))
 
-        Dim zip As String = Directory.GetFiles(uploads).Except(before).Single()
+        Dim zip As String = Directory.GetFiles(uploads).Except(before).Single(Function(file) file.Contains("_S2_"))
         Dim name As String = Path.GetFileNameWithoutExtension(zip)
         Assert.Matches("^P1_RT_S2_V3_12-15-2026_\d{14}$", name)
         Using archive As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(zip)
