@@ -236,8 +236,8 @@ Public Class frmMain
             ' upload file
             If File.Exists(gstrFileName) = True Then
 
-                Dim strFtpPath As String = System.Configuration.ConfigurationSettings.AppSettings("UploadFilePath")
-                UploadFile(strZipFileName, strFtpPath, System.Configuration.ConfigurationSettings.AppSettings("UploadFilePathUID"), System.Configuration.ConfigurationSettings.AppSettings("UploadFilePathPwd"))
+                Dim strUploadPath As String = System.Configuration.ConfigurationSettings.AppSettings("UploadFilePath")
+                UploadFile(strZipFileName, strUploadPath, System.Configuration.ConfigurationSettings.AppSettings("UploadFilePathUID"), System.Configuration.ConfigurationSettings.AppSettings("UploadFilePathPwd"))
                 UpdateListBox("Uploaded finished for " & strfilename)
             End If
 
@@ -323,13 +323,13 @@ Public Class frmMain
             fs = Nothing
 
             'Here you get the return value from the server
-            Dim strResponse As HttpWebResponse
-            strResponse = req.GetResponse()
+            Dim response As HttpWebResponse
+            response = req.GetResponse()
 
             'check the StatusCode for "Created"
             Dim sCode As HttpStatusCode
-            sCode = strResponse.StatusCode
-            strResponse.Close()
+            sCode = response.StatusCode
+            response.Close()
 
             ' Success needs every byte of the file written and a 201 Created reply. A 200 or 204
             ' reply shows the failure message. An error status makes GetResponse throw, which ends
