@@ -270,12 +270,9 @@ Public Class frmMain
             uri = uri.TrimEnd(New Char() {"/"c}) & "/" & Path.GetFileName(strFileToUpload)
 
 
-            Dim username As String = strUserName
-            Dim password As String = strPassword
-
             Dim req As System.Net.HttpWebRequest = WebRequest.Create(uri)
 
-            req.Credentials = New NetworkCredential(username, password)
+            req.Credentials = New NetworkCredential(strUserName, strPassword)
 
             req.Method = "PUT"
 
